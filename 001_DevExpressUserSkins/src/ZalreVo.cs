@@ -1,0 +1,15 @@
+namespace DevExpress.UserSkins {
+	public class ZalreVo {
+		public ZalreVo() {
+		}
+
+		public string[] SkinInfo1 {
+			get {
+				// Each get builds a new array, so caller edits stay local.
+				string[] result = new string[] { "ZalreVo", "zalrevo." };
+				return result;
+			}
+		}
+
+	}
+}
