@@ -21,6 +21,7 @@ End Class
 
 
 Module Extensions
+    <System.Runtime.CompilerServices.Extension()>
     Public Function OnlyMoney(ByVal s As String) As String
         If String.IsNullOrEmpty(s) Then
             Return s
@@ -29,6 +30,7 @@ Module Extensions
         ' minus sign is dropped.
         Return Regex.Replace(s, "[^0-9.,$]+?", "").Trim()
     End Function
+    <System.Runtime.CompilerServices.Extension()>
     Public Function OnlyLettersNumbers(ByVal s As String) As String
         If String.IsNullOrEmpty(s) Then
             Return s
@@ -40,6 +42,7 @@ Module Extensions
     ''' <summary>
     ''' Gives "1" only for text parsing as True; "yes", "1" or null give "0".
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function toUniversalBool(ByVal s As String) As String
         If String.IsNullOrEmpty(s) Then
             Return 0
@@ -54,6 +57,7 @@ Module Extensions
     ''' <summary>
     ''' Gives "1" for True, "0" for False.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function toUniversalBool(ByVal s As Boolean) As String
         If String.IsNullOrEmpty(s) Then
             Return 0
@@ -64,5 +68,9 @@ Module Extensions
         Else
             Return 0
         End If
+    End Function
+    <System.Runtime.CompilerServices.Extension()>
+    Public Function RemoveBadChars(ByVal s As String) As String
+        Return QuoteManager.RemoveBadChars(s)
     End Function
 End Module

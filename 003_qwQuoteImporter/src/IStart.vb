@@ -3,6 +3,7 @@ Imports System.Xml.Serialization
 
 Public Interface IExcell
 
+    Property ExcelItems As Array
     Function QuoteNumber() As String
     Function QuoteAccessories() As List(Of QuoteWerksQuoteImporterObject.Accessories)
     Function QuoteGroups() As List(Of QuoteWerksQuoteImporterObject.Group)

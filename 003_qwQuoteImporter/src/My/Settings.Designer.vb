@@ -772,4 +772,17 @@ Namespace My
 End Namespace
 
 Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.qwQuoteImporter.My.MySettings
+            Get
+                Return Global.qwQuoteImporter.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
