@@ -28,7 +28,7 @@ Public Class QuoteManager
         Dim document As XDocument
         Dim strError As String
         Try
-            request = WebRequest.Create("https://www.importhub.example/live/Request.aspx")
+            request = WebRequest.Create(My.Settings.ContentServerURL)
             request.Method = "POST"
             request.ContentType = "text/xml"
             Dim utf8 As New UTF8Encoding
@@ -66,9 +66,6 @@ Public Class QuoteManager
             Dim rethrown As Exception = caught
             Throw rethrown
         Finally
-            If (request IsNot Nothing) Then
-                request.GetRequestStream().Close()
-            End If
             If (response IsNot Nothing) Then
                 response.GetResponseStream().Close()
             End If
@@ -114,7 +111,7 @@ Public Class QuoteManager
         Dim response As WebResponse = Nothing
         Dim isExcel As Boolean = False
         Try
-            request = WebRequest.Create("https://www.importhub.example/live/Request.aspx")
+            request = WebRequest.Create(My.Settings.ContentServerURL)
             request.Method = "POST"
             request.ContentType = "text/xml"
             Dim utf8 As New UTF8Encoding
@@ -158,9 +155,6 @@ Public Class QuoteManager
             Dim rethrown As Exception = caught
             Throw rethrown
         Finally
-            If (request IsNot Nothing) Then
-                request.GetRequestStream().Close()
-            End If
             If (response IsNot Nothing) Then
                 response.GetResponseStream().Close()
             End If

@@ -768,6 +768,15 @@ Namespace My
                 Me("HPManufacturerName") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.importhub.example/live/Request.aspx")>  _
+        Public ReadOnly Property ContentServerURL() As String
+            Get
+                Return CType(Me("ContentServerURL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
