@@ -87,7 +87,7 @@ Public MustInherit Class HPBase
             ' The one quoted price is used as cost, price and list. A supplied list price replaces
             ' the list value just below.
             Dim index As Integer = QuoteWerksObject.ItemFunctions.AddLineItemToDocument _
-                (Quantity, Description, UnitPrice, UnitPrice, UnitPrice, "", frmMain.txtHPManufacturer.Text, PartNumber, frmMain.txtHPVendor.Text, True, 1, 0)
+                (Quantity, Description, UnitPrice, UnitPrice, UnitPrice, frmMain.txtHPManufacturer.Text, PartNumber, frmMain.txtHPVendor.Text, "", True, 1, 0)
             If Not String.IsNullOrEmpty(ListPrice) Then
                 QuoteWerksObject.ItemFunctions.LineItemSetValue(index, "UnitList", ListPrice)
             End If

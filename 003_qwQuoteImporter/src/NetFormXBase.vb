@@ -97,7 +97,7 @@ Public MustInherit Class NetFormXBase
                 If Not String.IsNullOrEmpty(_NfxProductId) AndAlso frmMain.chkNFXProductId.Checked Then
                     ' The target field name is taken from the form control's text. It is written
                     ' only when the matching check box is ticked.
-                    .SLIBufferSetValue(frmMain.radNetFCategoryText.Text, _NfxProductId)
+                    .SLIBufferSetValue(frmMain.radNetFProductId.Text, _NfxProductId)
                 End If
 
                 Dim _NfxModelName As String = _Group.ModelName
@@ -169,7 +169,7 @@ Public MustInherit Class NetFormXBase
                 ' Unlike the group line above, these attributes are written whenever they are
                 ' present. The check boxes are not consulted.
                 If Not String.IsNullOrEmpty(_NfxProductId) Then
-                    .SLIBufferSetValue(frmMain.radNetFCategoryText.Text, _NfxProductId)
+                    .SLIBufferSetValue(frmMain.radNetFProductId.Text, _NfxProductId)
                 End If
 
                 Dim _NfxModelName As String = _Group.ModelName
@@ -239,7 +239,7 @@ Public MustInherit Class NetFormXBase
                     ' As on the group lines, this attribute is written whenever it is present,
                     ' regardless of the check boxes.
                     If Not String.IsNullOrEmpty(_NfxProductId) Then
-                        .SLIBufferSetValue(frmMain.radNetFCategoryText.Text, _NfxProductId)
+                        .SLIBufferSetValue(frmMain.radNetFProductId.Text, _NfxProductId)
                     End If
 
                     Dim _NfxModelName As String = _Item.ModelName

@@ -229,7 +229,7 @@ Public Class QuoteManager
             If htmlContents = "excel document" Then
                 ContentServerRequest(htmlContents, folderPath, filePath, textString)
             Else
-                ContentServerRequest(htmlContents, folderPath, filePath, textString)
+                ContentServerRequest(CleanHTMLFile(htmlContents), folderPath, filePath, textString)
             End If
         End If
     End Sub
