@@ -234,6 +234,61 @@ Public Class QuoteManager
         End If
     End Sub
 
+    ''' <summary>
+    ''' Downloads an HP iQuote through the Content Server by the user's email and the quote ID.
+    ''' </summary>
+    Public Shared Function ContentServerRequest_HPQuote(ByVal email As String, ByVal quoteID As String) As String
+        Return ContentServerRequest_File(<HPQuoteDownloadRequest>
+                                             <RequestVersion>1.0</RequestVersion>
+                                             <AccessKey><%= Utils.EncryptData(Utils.webServiceTaxPassword, Utils.dataType.QuoteValet, Nothing) %></AccessKey>
+                                             <UserName></UserName>
+                                             <Password></Password>
+                                             <Email><%= email %></Email>
+                                             <QuoteID><%= quoteID %></QuoteID>
+                                         </HPQuoteDownloadRequest>)
+    End Function
+    ''' <summary>
+    ''' Fetches a Dell quote's XML through the Content Server by its GUID.
+    ''' </summary>
+    Public Shared Function ContentServerRequest_DellXML(ByVal guid As String) As String
+        Return ContentServerRequest_File(<DellXMLRequest>
+                                             <RequestVersion>1.0</RequestVersion>
+                                             <AccessKey><%= Utils.EncryptData(Utils.webServiceTaxPassword, Utils.dataType.QuoteValet, Nothing) %></AccessKey>
+                                             <UserName></UserName>
+                                             <Password></Password>
+                                             <GUID><%= guid %></GUID>
+                                         </DellXMLRequest>)
+    End Function
+    ''' <summary>
+    ''' Posts a request and returns the File the Content Server answers with; its ErrorDesc is
+    ''' thrown as a ParseError.
+    ''' </summary>
+    Private Shared Function ContentServerRequest_File(ByVal requestElement As XElement) As String
+        Dim request As WebRequest = WebRequest.Create(My.Settings.ContentServerURL)
+        request.Method = "POST"
+        request.ContentType = "text/xml"
+        Dim bytes As Byte() = New UTF8Encoding().GetBytes(requestElement.ToString())
+        request.ContentLength = CLng(bytes.Length)
+        Using requestStream As Stream = request.GetRequestStream()
+            requestStream.Write(bytes, 0, bytes.Length)
+        End Using
+        Dim document As XDocument
+        Using response As WebResponse = request.GetResponse()
+            Using reader As StreamReader = New StreamReader(response.GetResponseStream())
+                Try
+                    document = XDocument.Parse(reader.ReadToEnd())
+                Catch ex As Exception
+                    Throw New ParseError("Unable to parse xml input.")
+                End Try
+            End Using
+        End Using
+        Dim strError As String = document...<ErrorDesc>.Value
+        If (Not String.IsNullOrEmpty(strError)) Then
+            Throw New ParseError(HttpUtility.HtmlDecode(strError))
+        End If
+        Return document...<File>.Value
+    End Function
+
     Public Shared Function QuoteVersion(ByVal htmlContents As String, ByVal dellQuote As QuoteWerksQuoteImporterObject.GroupClass) As QuoteBase
         Return Nothing
     End Function
