@@ -76,8 +76,8 @@ Partial Public Class frmMain
 
     Private Sub btnPaste_Click(sender As Object, e As EventArgs) Handles btnPaste.Click, KryptonButton4.Click
         Dim text As String = Clipboard.GetText()
-        Dim html As String = If(Clipboard.ContainsText(TextDataFormat.Html), Clipboard.GetText(TextDataFormat.Html), text)
-        SetQuote(html, text, Nothing)
+        Dim html As String = Clipboard.GetText(TextDataFormat.Html)
+        SetQuote(If(String.IsNullOrEmpty(html), text, html), text, Nothing)
     End Sub
 
     Private Sub btnOpenFile_Click(sender As Object, e As EventArgs) Handles btnOpenFile.Click, KryptonButton5.Click
@@ -159,8 +159,16 @@ Partial Public Class frmMain
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Opens the product's web page; where no browser can be started, the message names it.
+    ''' </summary>
     Private Sub picQW_Click(sender As Object, e As EventArgs) Handles picQW.Click
-        Process.Start("http://" & linkQuoteWerks.Text)
+        Dim address As String = "http://" & linkQuoteWerks.Text
+        Try
+            Process.Start(address)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & ": " & address, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
     End Sub
 
     Private Sub KryptonHeaderGroup1_Paint(sender As Object, e As PaintEventArgs) Handles KryptonHeaderGroup1.Paint

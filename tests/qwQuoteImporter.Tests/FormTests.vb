@@ -58,6 +58,11 @@ Public Class FormTests
         Press(form.cmdStart)
         Assert.Equal({"Cable"}, DocumentLines().Select(Function(l) l("Description")))
         Assert.Empty(Application.OpenForms.OfType(Of Loading))
+        ' Another program's clipboard may offer the quote as text alone.
+        Clipboard.SetText(CiscoQuote.Replace("Cable", "Patch cord"))
+        form.KryptonButton4.PerformClick()
+        Press(form.cmdStart)
+        Assert.Equal("Patch cord", DocumentLines().Last()("Description"))
     End Sub
 
     <Fact>
@@ -135,6 +140,14 @@ Public Class FormTests
         Assert.Single(Dialogs(Sub() form.cmdDownloadQuote.PerformClick()))
         Dim ex = Assert.Throws(Of ParseError)(Function() QuoteManager.ContentServerRequest_HPQuote("buyer@example.com", "HPQ-404"))
         Assert.Equal("Quote HPQ-404 was not found.", ex.Message)
+    End Sub
+
+    <Fact>
+    Public Sub LogoOpensTheProductPageOrNamesIt()
+        Dim form = NewForm()
+        Dim shown = Dialogs(Sub() GetType(frmMain).GetMethod("picQW_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form.picQW, EventArgs.Empty}))
+        Assert.True(shown.Count <= 1)
+        Assert.False(form.IsDisposed)
     End Sub
 
     <Fact>
