@@ -159,8 +159,8 @@ Public MustInherit Class CiscoBase
 
                 Dim PriceMod As String = String.Empty
 
-                If Not String.IsNullOrEmpty(Group.Discount) AndAlso CDec(Group.Discount) > 0 Then
-                    PriceMod = "D" & Group.Discount
+                If Not String.IsNullOrEmpty(Group.Discount.OnlyMoney) AndAlso CDec(Group.Discount.OnlyMoney) > 0 Then
+                    PriceMod = "D" & Group.Discount.OnlyMoney
                 End If
 
                 With QuoteWerksObject.ItemFunctions
@@ -226,9 +226,9 @@ Public MustInherit Class CiscoBase
                         End If
                     End If
 
-                    ' PriceModifier is written here whatever the discount option says, so with
-                    ' CostModifier chosen the group line carries the discount in both fields.
-                    .SLIBufferSetValue("PriceModifier", PriceMod)
+                    ' Without the PriceModifier option the field is emptied, so no discount is
+                    ' applied twice or left in the buffer for the item lines.
+                    .SLIBufferSetValue("PriceModifier", If(frmMain.chkCiscoDiscountField.Checked AndAlso frmMain.cboCiscoDiscountField.Text = "PriceModifier", PriceMod, ""))
 
                     .SLIBufferSetValue("LineType", 1)
                     .SLIBufferSetValue("LineAttributes", 10)
@@ -248,8 +248,8 @@ Public MustInherit Class CiscoBase
 
                 Dim PartPrice = Item.Price
 
-                If String.IsNullOrEmpty(Price) Then
-                    Price = "0"
+                If String.IsNullOrEmpty(PartPrice) Then
+                    PartPrice = "0"
                 End If
 
                 Dim GroupDescription = Item.Description.RemoveBadChars
@@ -325,7 +325,7 @@ Public MustInherit Class CiscoBase
                     Dim att As Integer = 10
 
                     'Cisco will want prices hidden
-                    If Price = 0 Then
+                    If PartPrice = 0 Then
                         If frmMain.chkHidePrice.Checked Then att += 2
                         If frmMain.chkLineNoAttribute.Checked Then att += 4
                     End If
@@ -357,9 +357,9 @@ Public MustInherit Class CiscoBase
         Dim LastComment = String.Empty
 
         ' If any accessory or group has a picture but the QuoteWerks version check fails, pictures
-        ' are turned off for the whole call and the tip is shown once. dq.Groups is read here, so
-        ' it must not be Nothing.
-        If dq.Accessories.Where(Function(x) Not String.IsNullOrEmpty(x.Picture)).Select(Function(x) x.Picture).Count + dq.Groups.Where(Function(x) Not String.IsNullOrEmpty(x.GroupPicture)).Select(Function(x) x.GroupPicture).Count > 0 AndAlso Not QWVersionCheckForImages() AndAlso frmMain.chkIncludeCiscoPictures.Checked Then
+        ' are turned off for the whole call and the tip is shown once. A missing group list counts
+        ' as empty.
+        If dq.Accessories.Where(Function(x) Not String.IsNullOrEmpty(x.Picture)).Select(Function(x) x.Picture).Count + If(dq.Groups, New List(Of Group)).Where(Function(x) Not String.IsNullOrEmpty(x.GroupPicture)).Select(Function(x) x.GroupPicture).Count > 0 AndAlso Not QWVersionCheckForImages() AndAlso frmMain.chkIncludeCiscoPictures.Checked Then
             CanAddPictures = False
             MessageBox.Show("If you have the latest version of QuoteWerks (v4.7 build 102 or higher) then you can import the pictures from your quote into a QuoteWerk lineitem.", "Did you know?", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -563,11 +563,10 @@ Public MustInherit Class CiscoBase
                         Dim PictureDestinationPath As String = Accessory.Picture.ToString.Replace(New IO.FileInfo(Accessory.Picture).Name, "")
 
                         ' The folder part of Picture loses its last five characters before it is
-                        ' joined under Temp beside the executable, so it must be at least five
-                        ' characters long, or Remove throws outside the Try. For a Picture of
-                        ' "Q1\img\a.png", the folder part "Q1\img\" becomes "Q1", which gives
-                        ' Temp\Q1\Q1\img\a.png.
-                        Dim PictureFullPath As String = IO.Path.Combine(IO.Path.Combine(IO.Path.Combine(IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath), "Temp"), PictureDestinationPath.Remove(PictureDestinationPath.Length - 5)), Accessory.Picture)
+                        ' joined under Temp beside the executable; a shorter one is dropped. For a
+                        ' Picture of "Q1\img\a.png", the folder part "Q1\img\" becomes "Q1", which
+                        ' gives Temp\Q1\Q1\img\a.png.
+                        Dim PictureFullPath As String = IO.Path.Combine(IO.Path.Combine(IO.Path.Combine(IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath), "Temp"), PictureDestinationPath.Substring(0, Math.Max(0, PictureDestinationPath.Length - 5))), Accessory.Picture)
 
                         ' Only the folder is checked, not the file. A missing file makes the copy
                         ' throw, the empty Catch absorbs it, and the line is added without a
@@ -629,6 +628,8 @@ Public MustInherit Class CiscoBase
 
                     If Not String.IsNullOrEmpty(Accessory.ItemNotes) Then
                         .SLIBufferSetValue("Notes", Accessory.ItemNotes)
+                    Else
+                        .SLIBufferSetValue("Notes", String.Empty)
                     End If
 
                     If frmMain.pnlServiceDuration.Visible AndAlso frmMain.chkServiceDurationCustomFieldText.Checked Then

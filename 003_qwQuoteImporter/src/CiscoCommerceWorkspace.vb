@@ -62,7 +62,7 @@ Public Class CiscoCommerceWorkspace
             'Add an SLI item to the MLI buffer.
             With QuoteBase.QuoteWerksObject.ItemFunctions
                 'Add the Group Quantity
-                .SLIBufferSetValue("QtyBase", g.GroupQuantity)
+                .SLIBufferSetValue("QtyBase", groupquantity)
                 'Add the Group Description
                 .SLIBufferSetValue("Description", g.GroupDescription)
                 .SLIBufferSetValue("UnitCost", GroupUnitCost)
@@ -102,7 +102,7 @@ Public Class CiscoCommerceWorkspace
             If String.IsNullOrEmpty(GroupUnitCost) Then GroupUnitCost = "0"
             With QuoteBase.QuoteWerksObject.ItemFunctions
                 Dim GroupQty As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 1)
-                Dim GroupMultiplier As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 0)
+                Dim GroupMultiplier As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 1)
                 .SLIBufferSetValue("QtyGroupMultiplier", GroupMultiplier)
                 ' Same split for the group line: its quantity divided by the group multiplier,
                 ' e.g. 3 / 3 = 1.
@@ -149,7 +149,7 @@ Public Class CiscoCommerceWorkspace
                 'Add an SLI item to the MLI buffer.
                 With QuoteBase.QuoteWerksObject.ItemFunctions
                     Dim ItemQuantity As Integer = If(Not String.IsNullOrEmpty(i.Quantity), CInt(i.Quantity), 1)
-                    Dim ItemGroupMultiplier As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 0)
+                    Dim ItemGroupMultiplier As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 1)
                     .SLIBufferSetValue("QtyGroupMultiplier", ItemGroupMultiplier)
                     ' QtyBase is the item's total quantity divided by the group quantity, e.g. 6 /
                     ' 3 = 2, with the group quantity set as QtyGroupMultiplier. A non-numeric

@@ -216,8 +216,8 @@ Public MustInherit Class HPBase
                     Dim Adiscount As String = String.Empty
                     ' The discount goes into PriceModifier as "D" followed by the value, so "5"
                     ' gives "D5". A zero or missing discount leaves PriceModifier empty.
-                    If Not String.IsNullOrEmpty(oGroup.Discount) AndAlso CDec(oGroup.Discount) > 0 Then
-                        Adiscount = "D" & oGroup.Discount
+                    If Not String.IsNullOrEmpty(oGroup.Discount.OnlyMoney) AndAlso CDec(oGroup.Discount.OnlyMoney) > 0 Then
+                        Adiscount = "D" & oGroup.Discount.OnlyMoney
                     End If
 
                     With QuoteWerksObject.ItemFunctions
@@ -320,6 +320,7 @@ Public MustInherit Class HPBase
                         .SLIBufferSetValue("Manufacturer", fManufacturer)
                         .SLIBufferSetValue("ManufacturerPartNumber", oItem.PartNumber)
                         .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
+                        .SLIBufferSetValue("PriceModifier", ItemDiscount)
                         .SLIBufferSetValue("LineType", 1)
                         ' Items are written with the same LineAttributes value as the group
                         ' quantity line.

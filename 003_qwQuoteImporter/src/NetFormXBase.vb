@@ -144,7 +144,7 @@ Public MustInherit Class NetFormXBase
                     ' gives 2. It throws if the text is not numeric.
                     _iEndQty = CInt(_Group.GroupQuantity)
                 End If
-                Dim _iEndMultiplier As Integer = 0
+                Dim _iEndMultiplier As Integer = 1
                 If Not String.IsNullOrEmpty(_Group.GroupQuantity) Then
                     _iEndMultiplier = CInt(_Group.GroupQuantity)
                 End If
@@ -214,7 +214,7 @@ Public MustInherit Class NetFormXBase
                     If Not String.IsNullOrEmpty(_Item.Quantity) Then
                         _iEndQty = CInt(_Item.Quantity)
                     End If
-                    Dim _iEndMultiplier As Integer = 0
+                    Dim _iEndMultiplier As Integer = 1
                     If Not String.IsNullOrEmpty(_Group.GroupQuantity) Then
                         _iEndMultiplier = CInt(_Group.GroupQuantity)
                     End If

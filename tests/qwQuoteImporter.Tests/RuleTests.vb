@@ -53,6 +53,48 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub CiscoAccessoriesWithoutGroupListKeepTheirOwnNotesAndBarePicture()
+        Dim form = NewForm()
+        form.chkIncludeCiscoPictures.Checked = True
+        Dim folder As String = Path.Combine(Home, "quote")
+        Directory.CreateDirectory(folder)
+        File.WriteAllBytes(Path.Combine(folder, "a.png"), {0})
+        Dim dq = Quote({New Accessories With {.PartNumber = "A-1", .Description = "First", .Quantity = "1", .UnitPrice = "5", .ItemNotes = "Rack 2", .Picture = "a.png"},
+                        New Accessories With {.PartNumber = "A-2", .Description = "Second", .Quantity = "1", .UnitPrice = "5"}}, Nothing)
+        dq.FilePath = Path.Combine(folder, "quote.html")
+        Call New CiscoQTP().Start(dq)
+        Dim lines = DocumentLines()
+        Assert.Equal({"Rack 2", ""}, lines.Select(Function(l) l("Notes")))
+        Assert.Equal({Path.Combine(Home, "Images", "Q-1-a.png"), "64"}, {lines(0)("PictureFile"), lines(0)("LineAttributes")})
+    End Sub
+
+    <Fact>
+    Public Sub CiscoGroupDiscountOnlyAsChosenAndItemPricesHiddenByTheirOwnPrice()
+        Dim form = NewForm()
+        form.chkCiscoDiscountField.Checked = False
+        form.chkHidePrice.Checked = True
+        form.chkLineNoAttribute.Checked = False
+        Dim routers = Bundle("Router Bundle", "1", "500", New GroupItems With {.Description = "Router", .Quantity = "1", .Price = "0"},
+                             New GroupItems With {.Description = "Power", .Quantity = "1", .Price = "100"})
+        routers.Discount = "10%"
+        Call New CiscoQTP().Start(Quote({}, {routers}))
+        Dim lines = DocumentLines()
+        Assert.Equal({"", "", ""}, lines.Skip(1).Select(Function(l) l("PriceModifier")))
+        Assert.Equal({"12", "10"}, lines.Skip(2).Select(Function(l) l("LineAttributes")))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyGroupQuantityCountsAsOne()
+        NewForm()
+        Dim stack = Quote({}, {Bundle("Stack", "", "100", New GroupItems With {.Description = "Switch", .Quantity = "2", .Price = "50"})})
+        Call New CiscoCommerceWorkspace().Start(stack)
+        Call New CiscoNetFormX().Start(stack)
+        Dim lines = DocumentLines()
+        Assert.Equal({"1", "1", "2", "1", "2"}, {0, 1, 2, 4, 5}.Select(Function(i) lines(i)("QtyBase")))
+        Assert.Equal({"1", "1", "1", "1"}, {1, 2, 4, 5}.Select(Function(i) lines(i)("QtyGroupMultiplier")))
+    End Sub
+
+    <Fact>
     Public Sub NetFormXWritesEachAttributeToItsOwnField()
         Dim form = NewForm()
         form.radNetFProductId.Text = "CustomText01"
@@ -79,6 +121,16 @@ Public Class RuleTests
         Dim lines = DocumentLines()
         Assert.Equal({"HP", "Reseller"}, {lines(0)("Vendor"), lines(4)("Vendor")})
         Assert.Equal({"Seagate", "Hewlett Packard Enterprise"}, {lines(2)("Manufacturer"), lines(3)("Manufacturer")})
+    End Sub
+
+    <Fact>
+    Public Sub HPItemLinesCarryTheirOwnDiscount()
+        NewForm()
+        Dim server = Bundle("Server", "1", "900", New GroupItems With {.Description = "Disk", .Quantity = "1", .Price = "50", .Discount = "5"},
+                            New GroupItems With {.Description = "Fan", .Quantity = "1", .Price = "5"})
+        server.Discount = "10%"
+        Call New HPiQuote().Start(Quote({}, {server}))
+        Assert.Equal({"D10", "D5", ""}, DocumentLines().Skip(1).Select(Function(l) l("PriceModifier")))
     End Sub
 
     <Fact>
