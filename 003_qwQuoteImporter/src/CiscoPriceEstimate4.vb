@@ -54,13 +54,13 @@ Public Class CiscoPriceEstimate4
                     ' Columns are 1 vendor, 2 line number, 3 part, 5 description, 6 quantity,
                     ' 9 price, 10 discount and 12 lead time.
                     Dim lineNumber As String = If(ExcelItems(i, 2) Is Nothing, Nothing, ExcelItems(i, 2).ToString())
-                    ' A blank or dotless line number ends the data. Returning here leaves the
-                    ' group still being filled out of the result.
+                    ' A blank or dotless line number ends the data; the group still being filled
+                    ' is added after the loop.
                     If String.IsNullOrEmpty(lineNumber) Then
-                        Return groupInfos
+                        Exit For
                     End If
                     If Not lineNumber.Contains(".") Then
-                        Return groupInfos
+                        Exit For
                     End If
                     ' The part before the first dot is the group ID, so "3.1" gives 3. A
                     ' non-numeric prefix throws.
@@ -91,7 +91,7 @@ Public Class CiscoPriceEstimate4
 
                         Dim leadTime As String = If(ExcelItems(i, 12) Is Nothing, Nothing, ExcelItems(i, 12).ToString())
                         ' An "n/a" lead time is stored as an empty string.
-                        If leadTime.ToLower() = "n/a" Then
+                        If leadTime IsNot Nothing AndAlso leadTime.ToLower() = "n/a" Then
                             leadTime = ""
                         End If
                         info.LeadTime = leadTime
@@ -107,7 +107,7 @@ Public Class CiscoPriceEstimate4
                             .Discount = If(ExcelItems(i, 10) Is Nothing, Nothing, ExcelItems(i, 10).ToString())
                         }
                         Dim leadTime As String = If(ExcelItems(i, 12) Is Nothing, Nothing, ExcelItems(i, 12).ToString())
-                        If leadTime.ToLower() = "n/a" Then
+                        If leadTime IsNot Nothing AndAlso leadTime.ToLower() = "n/a" Then
                             leadTime = ""
                         End If
                         productItem.LeadTime = leadTime

@@ -58,9 +58,9 @@ Public Class CiscoPriceEstimate5
                         Continue For
                     End If
                     ' A line number with no dot ends the data, and the group still being
-                    ' filled is not added.
+                    ' filled is added after the loop.
                     If Not lineNumber.Contains(".") Then
-                        Return groupInfos
+                        Exit For
                     End If
                     ' The integer before the first dot is the group ID. 0 means no group
                     ' started, and the first row of a new prefix becomes the group header.
@@ -102,7 +102,7 @@ Public Class CiscoPriceEstimate5
                         ' their own value.
                         info.QuantityModifier = quantityModifier
                         Dim leadTime As String = If(ExcelItems(i, 7) Is Nothing, Nothing, ExcelItems(i, 7).ToString())
-                        If leadTime.ToLower() = "n/a" Then
+                        If leadTime IsNot Nothing AndAlso leadTime.ToLower() = "n/a" Then
                             leadTime = ""
                         End If
                         info.LeadTime = leadTime
@@ -118,7 +118,7 @@ Public Class CiscoPriceEstimate5
                         }
 
                         Dim leadTime As String = If(ExcelItems(i, 7) Is Nothing, Nothing, ExcelItems(i, 7).ToString())
-                        If leadTime.ToLower() = "n/a" Then
+                        If leadTime IsNot Nothing AndAlso leadTime.ToLower() = "n/a" Then
                             leadTime = ""
                         End If
                         productItem.LeadTime = leadTime

@@ -120,13 +120,13 @@ Public Class CiscoPriceEstimate
 
                         Dim lineNumberText As String = ExcelItems(i, 1)?.ToString
                         If String.IsNullOrEmpty(lineNumberText) Then
-                            ' Returning here leaves the group still being built out of the result.
-                            ' No rows after this one are read.
-                            Return _group
+                            ' No rows after this one are read; the group still being built is
+                            ' added after the loop.
+                            Exit For
                         End If
 
                         If Not lineNumberText.Contains(".") Then
-                            Return _group
+                            Exit For
                         End If
 
 
@@ -246,8 +246,8 @@ Public Class CiscoPriceEstimate2
                     Return Nothing
                 End If
 
-                ' Rows are read to the last row of the array, with no end marker or blank-row
-                ' stop. Blank rows after the data become items of the last group.
+                ' Rows are read to the last row of the array, with no end marker. Rows with an
+                ' empty column one, such as blank rows after the data, are skipped.
                 Dim validThroughLine As Int32 = ExcelItems.GetLength(0) + 1
                 If validThroughLine = 0 Then
                     Return Nothing
@@ -258,6 +258,7 @@ Public Class CiscoPriceEstimate2
                     For i As Int32 = partNumberline To validThroughLine - 1
 
                         Dim NewGroup As Boolean = False
+                        If String.IsNullOrEmpty(ExcelItems(i, 1)?.ToString) Then Continue For
 
                         ' A non-empty column eleven opens a new group, and rows with it empty are
                         ' items of the current group. While GroupID is still 0, the row opens a
@@ -381,14 +382,14 @@ Public Class CiscoPriceEstimate3
                         Dim NewGroup As Boolean = False
 
                         ' Line numbers come from column two. As in CiscoPriceEstimate, the first
-                        ' blank or dotless value ends the read, and the open group is left out of
-                        ' the result.
+                        ' blank or dotless value ends the read, and the open group is added after
+                        ' the loop.
                         Dim lineNumberText As String = ExcelItems(i, 2)?.ToString
                         If String.IsNullOrEmpty(lineNumberText) Then
-                            Return _group
+                            Exit For
                         End If
                         If Not lineNumberText.Contains(".") Then
-                            Return _group
+                            Exit For
                         End If
 
                         Dim groupID As Integer = lineNumberText.Split("."c)(0)

@@ -47,7 +47,7 @@ Public Class PublicCallTests
             {19, 1, "3.1"}, {19, 2, "PART-A"}, {19, 4, "Part A"}, {19, 6, "18"}, {19, 8, "100.00"}, {19, 10, "4"},
             {20, 1, "4.0"}, {20, 2, "BUNDLE-2"}, {20, 4, "Second"}, {20, 10, "1"},
             {21, 1, "Totals"},
-            {23, 1, "Valid through: 04/17/2016"}))
+            {24, 1, "Valid through: 04/17/2016"}))
         Assert.Equal("EST-55", reader.QuoteNumber())
         Assert.Empty(reader.QuoteAccessories())
         Dim groups = reader.QuoteGroups()
@@ -60,7 +60,7 @@ Public Class PublicCallTests
 
     <Fact>
     Public Sub PriceEstimate3ReadsVendorLayoutAndBlanksNaLeadTime()
-        Dim reader As IExcell = New CiscoPriceEstimate3(Sheet(5, 14,
+        Dim reader As IExcell = New CiscoPriceEstimate3(Sheet(6, 14,
             {1, 1, "Vendor"}, {1, 7, "Description"},
             {2, 1, "Cisco"}, {2, 2, "1.0"}, {2, 6, "C9300"}, {2, 7, "Switch"}, {2, 8, "2"}, {2, 11, "$500.00"}, {2, 12, "10"}, {2, 14, "N/A"},
             {3, 1, "Cisco"}, {3, 2, "1.1"}, {3, 6, "PWR-1"}, {3, 7, "Power"}, {3, 8, "2"}, {3, 11, "50"}, {3, 14, "14 days"},
@@ -72,6 +72,20 @@ Public Class PublicCallTests
         Assert.Equal({"C9300", "Cisco", "10", "", "$500.00"}, {groups(0).PartNumber, groups(0).Vendor, groups(0).Discount, groups(0).LeadTime, groups(0).SystemPrice})
         Assert.Equal({"PWR-1", "14 days"}, {groups(0).GroupItems(0).PartNumber, groups(0).GroupItems(0).LeadTime})
         Assert.Equal("", groups(1).LeadTime)
+    End Sub
+
+    <Fact>
+    Public Sub PriceEstimateLayoutsKeepTheLastGroupPastBlankCells()
+        Dim estimate2 As IExcell = New CiscoPriceEstimate2(Sheet(5, 11, {1, 1, "Part Number"},
+            {2, 1, "BUNDLE-1"}, {2, 2, "1"}, {2, 11, "1"}, {3, 1, "PWR-1"}, {3, 2, "2"}))
+        Dim estimate4 As IExcell = New CiscoPriceEstimate4(Sheet(5, 12, {1, 1, "Vendor"},
+            {2, 2, "1.0"}, {2, 5, "Switch"}, {3, 2, "1.1"}, {3, 5, "Power"}, {4, 2, "Total"}))
+        Dim estimate5 As IExcell = New CiscoPriceEstimate5(Sheet(7, 13, {1, 1, "Estimate ID: 7"}, {2, 1, "Line Number"},
+            {3, 1, "1.0"}, {3, 4, "Switch"}, {4, 1, "1.1"}, {4, 4, "Power"}, {5, 1, "Total"}))
+        For Each reader In {estimate2, estimate4, estimate5}
+            Dim group = Assert.Single(reader.QuoteGroups())
+            Assert.Equal({Nothing, Nothing}, {group.LeadTime, Assert.Single(group.GroupItems).LeadTime})
+        Next
     End Sub
 
     <Fact>
