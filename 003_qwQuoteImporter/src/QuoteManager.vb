@@ -196,6 +196,8 @@ Public Class QuoteManager
             Try
                 If isExcel Then
                     htmlContents = "excel document"
+                Else
+                    htmlContents = HttpUtility.HtmlDecode(htmlContents)
                 End If
                 qwqi.QuoteType = ContentServerRequest_FileType(htmlContents, False, quoteBaseName, filePath)
             Catch

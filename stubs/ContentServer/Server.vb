@@ -75,10 +75,8 @@ Public Class Server
         Dim value = Function(name As String) If(request.Element(name)?.Value, "").Trim()
         Select Case request.Name.LocalName
             Case "QuoteImportRequest", "QuoteFileTypeRequest"
-                ' File arrives HTML-encoded inside the XML. The importer builds the file-type request
-                ' from the text it already encoded for the import request, so that one is encoded twice.
+                ' File arrives HTML-encoded inside the XML.
                 Dim file As String = WebUtility.HtmlDecode(value("File"))
-                If request.Name.LocalName = "QuoteFileTypeRequest" Then file = WebUtility.HtmlDecode(file)
                 Dim quote As QuoteFile = QuoteFile.Read(file, value("IsExcel") = "1")
                 If quote.QuoteBase Is Nothing Then Return ErrorAnswer("Unable to determine the quote type.")
                 If request.Name.LocalName = "QuoteFileTypeRequest" Then

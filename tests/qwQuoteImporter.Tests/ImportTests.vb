@@ -59,7 +59,7 @@ Public Class ImportTests
     <Fact>
     Public Sub CommerceWorkspaceQuoteWithGroup()
         NewForm()
-        Dim lines = Import("<p>Cisco Commerce Workspace estimate</p><table>" &
+        Dim lines = Import("<p>Cisco Commerce<br>Workspace estimate</p><table>" &
             "<tr><td></td><td>Catalyst Bundle</td><td>3</td><td>300</td></tr>" &
             "<tr><td>C9200</td><td>Switch</td><td>6</td><td>100</td></tr></table>")
         Assert.Equal({"Catalyst Bundle", "Catalyst Bundle", "Switch"}, lines.Select(Function(l) l("Description")))
