@@ -9,7 +9,7 @@ Public Class INIManager
                      ByVal lpAppName As String, _
                      ByVal lpKeyName As String, _
                      ByVal lpDefault As String, _
-                     ByVal lpReturnString As String, _
+                     ByVal lpReturnString As System.Text.StringBuilder, _
                      ByVal nSize As Integer, _
                      ByVal lpFilename As String) As Integer
     End Function
@@ -35,19 +35,19 @@ Public Class INIManager
     Public Shared Function GetKeyValue(ByVal Heading As String, ByVal KeyName As String, _
         ByVal FileName As String, Optional ByRef bFound As Boolean = True) As String
 
-        Dim sSearch As String
+        Dim sSearch As System.Text.StringBuilder
         Dim nChars As Integer
         Dim sValue As String
 
-        ' The API writes into this string, so values over 254 characters come back truncated.
-        sSearch = New String("0"c, 255)
+        ' The API writes into this buffer, so values over 254 characters come back truncated.
+        sSearch = New System.Text.StringBuilder(255)
 
         ' A missing file, section or key yields this default, so a stored value of exactly
         ' {NotFound} also reads as not found.
-        nChars = GetPrivateProfileString(Heading, KeyName, "{NotFound}", sSearch, Len(sSearch), FileName)
+        nChars = GetPrivateProfileString(Heading, KeyName, "{NotFound}", sSearch, sSearch.Capacity, FileName)
 
         ' nChars excludes the terminating null, so only the characters written are kept.
-        sValue = Left$(sSearch, nChars)
+        sValue = Left$(sSearch.ToString(), nChars)
         If sValue = "{NotFound}" Then
             bFound = False
             sValue = ""
@@ -62,16 +62,16 @@ Public Class INIManager
     Public Shared Function GetKeyValueorDefault(ByVal Heading As String, ByVal KeyName As String, ByVal DefaultValue As String, _
         ByVal FileName As String) As String
 
-        Dim sSearch As String
+        Dim sSearch As System.Text.StringBuilder
         Dim nChars As Integer
         Dim sValue As String
 
-        sSearch = New String("0"c, 255)
+        sSearch = New System.Text.StringBuilder(255)
 
         ' DefaultValue is returned when the key is missing.
-        nChars = GetPrivateProfileString(Heading, KeyName, DefaultValue, sSearch, Len(sSearch), FileName)
+        nChars = GetPrivateProfileString(Heading, KeyName, DefaultValue, sSearch, sSearch.Capacity, FileName)
 
-        sValue = Left$(sSearch, nChars)
+        sValue = Left$(sSearch.ToString(), nChars)
 
         Return sValue
 
