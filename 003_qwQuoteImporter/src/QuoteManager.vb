@@ -126,14 +126,14 @@ Public Class QuoteManager
             End If
             htmlContents = ReplaceHexadecimalSymbols(htmlContents)
             textString = ReplaceHexadecimalSymbols(textString)
-            htmlContents = System.Web.HttpUtility.HtmlEncode(htmlContents)
+            Dim encodedContents As String = System.Web.HttpUtility.HtmlEncode(htmlContents)
             textString = System.Web.HttpUtility.HtmlEncode(textString)
             Dim requestElement As XElement = <QuoteImportRequest>
                                                  <RequestVersion>1.0</RequestVersion>
                                                  <AccessKey><%= accessKey %></AccessKey>
                                                  <UserName></UserName>
                                                  <Password></Password>
-                                                 <File><%= htmlContents %></File>
+                                                 <File><%= encodedContents %></File>
                                                  <FileText><%= textString %></FileText>
                                                  <IsExcel><%= isExcel.toUniversalBool() %></IsExcel>
                                                  <Version><%= QuoteBase.QWVersion %></Version>
@@ -196,8 +196,6 @@ Public Class QuoteManager
             Try
                 If isExcel Then
                     htmlContents = "excel document"
-                Else
-                    htmlContents = HttpUtility.HtmlDecode(htmlContents)
                 End If
                 qwqi.QuoteType = ContentServerRequest_FileType(htmlContents, False, quoteBaseName, filePath)
             Catch
