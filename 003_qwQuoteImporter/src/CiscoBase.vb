@@ -218,6 +218,10 @@ Public MustInherit Class CiscoBase
                         End If
                     End If
 
+                    ' Emptied first, so without the PriceModifier option no discount is applied
+                    ' twice or left in the buffer for the item lines.
+                    .SLIBufferSetValue("PriceModifier", "")
+
                     If frmMain.chkCiscoDiscountField.Checked Then
                         If frmMain.cboCiscoDiscountField.Text = "PriceModifier" Then
                             .SLIBufferSetValue("PriceModifier", PriceMod)
@@ -225,10 +229,6 @@ Public MustInherit Class CiscoBase
                             .SLIBufferSetValue("CostModifier", PriceMod)
                         End If
                     End If
-
-                    ' Without the PriceModifier option the field is emptied, so no discount is
-                    ' applied twice or left in the buffer for the item lines.
-                    .SLIBufferSetValue("PriceModifier", If(frmMain.chkCiscoDiscountField.Checked AndAlso frmMain.cboCiscoDiscountField.Text = "PriceModifier", PriceMod, ""))
 
                     .SLIBufferSetValue("LineType", 1)
                     .SLIBufferSetValue("LineAttributes", 10)
