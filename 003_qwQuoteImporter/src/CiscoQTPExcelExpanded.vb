@@ -123,9 +123,9 @@ Public Class CiscoQTPExcelExpanded
     Public Overrides Function QuoteNumber() As String
         Dim quote As String = String.Empty
         If ExcelItems(2, 2) IsNot Nothing Then
-            If ExcelItems(2, 2).ToString().Trim() = "Quote No:" Then
-                ' The quote number sits beside its label in row 2, column 3. Any other sheet
-                ' returns an empty string.
+            If ExcelItems(2, 2).ToString().Trim() = "Quote No:" AndAlso ExcelItems(2, 3) IsNot Nothing Then
+                ' The quote number sits beside its label in row 2, column 3. A blank cell or any
+                ' other sheet returns an empty string.
                 quote = ExcelItems(2, 3).ToString().Trim()
             End If
         End If

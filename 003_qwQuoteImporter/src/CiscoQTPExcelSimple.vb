@@ -44,7 +44,7 @@ Public Class CiscoQTPExcelSimple
     Public Overrides Function QuoteNumber() As String
         Dim ret As String = String.Empty
         ' The label sits in row 2, column 2, and the quote number is the cell to its right.
-        If ExcelItems(2, 2) IsNot Nothing AndAlso ExcelItems(2, 2).ToString.Trim = "Quote No:" Then
+        If ExcelItems(2, 2) IsNot Nothing AndAlso ExcelItems(2, 2).ToString.Trim = "Quote No:" AndAlso ExcelItems(2, 3) IsNot Nothing Then
             ret = ExcelItems(2, 3).ToString.Trim()
         End If
         Return ret
