@@ -64,7 +64,7 @@ Public Class CiscoCommerceWorkspace
                 'Add the Group Quantity
                 .SLIBufferSetValue("QtyBase", groupquantity)
                 'Add the Group Description
-                .SLIBufferSetValue("Description", g.GroupDescription)
+                .SLIBufferSetValue("Description", GroupDescription)
                 .SLIBufferSetValue("UnitCost", GroupUnitCost)
                 .SLIBufferSetValue("UnitPrice", GroupUnitCost)
                 .SLIBufferSetValue("UnitList", GroupUnitCost)
@@ -99,7 +99,7 @@ Public Class CiscoCommerceWorkspace
                 GroupDiscount = String.Concat("D", g.Discount)
             End If
             Dim unitcost As String = g.SystemPrice
-            If String.IsNullOrEmpty(GroupUnitCost) Then GroupUnitCost = "0"
+            If String.IsNullOrEmpty(unitcost) Then unitcost = "0"
             With QuoteBase.QuoteWerksObject.ItemFunctions
                 Dim GroupQty As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 1)
                 Dim GroupMultiplier As Integer = If(Not String.IsNullOrEmpty(g.GroupQuantity), CInt(g.GroupQuantity), 1)
@@ -107,7 +107,7 @@ Public Class CiscoCommerceWorkspace
                 ' Same split for the group line: its quantity divided by the group multiplier,
                 ' e.g. 3 / 3 = 1.
                 .SLIBufferSetValue("QtyBase", GroupQty / GroupMultiplier)
-                .SLIBufferSetValue("Description", g.GroupDescription)
+                .SLIBufferSetValue("Description", GroupDescription)
                 .SLIBufferSetValue("UnitCost", unitcost)
                 .SLIBufferSetValue("UnitPrice", unitcost)
                 .SLIBufferSetValue("UnitList", unitcost)
@@ -145,7 +145,7 @@ Public Class CiscoCommerceWorkspace
                 End If
                 'The unit price of the item.
                 Dim UnitPrice As String = i.Price
-                If String.IsNullOrEmpty(GroupUnitCost) Then GroupUnitCost = "0"
+                If String.IsNullOrEmpty(UnitPrice) Then UnitPrice = "0"
                 'Add an SLI item to the MLI buffer.
                 With QuoteBase.QuoteWerksObject.ItemFunctions
                     Dim ItemQuantity As Integer = If(Not String.IsNullOrEmpty(i.Quantity), CInt(i.Quantity), 1)

@@ -266,8 +266,8 @@ Public MustInherit Class HPBase
                     ' Each item's own price is used as cost, price and list. The group's system
                     ' price does not apply to items.
                     Dim UnitPrice As String = oItem.Price
-                    If String.IsNullOrEmpty(SystemPrice) Then
-                        SystemPrice = "0"
+                    If String.IsNullOrEmpty(UnitPrice) Then
+                        UnitPrice = "0"
                     End If
                     Dim fDescription As String = QuoteManager.RemoveBadChars(oItem.Description)
                     Dim fClassText As String = String.Empty
