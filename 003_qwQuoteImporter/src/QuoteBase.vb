@@ -302,8 +302,9 @@ Public MustInherit Class QuoteBase
 								Dim baseDir As String = Path.GetFullPath(imageDir).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
 								Dim picturePath As String = Path.GetFullPath(Path.Combine(imageDir, picturefilename))
 								If picturePath.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase) AndAlso picturePath.Length > baseDir.Length Then
-									Dim client As New WebClient
-									client.DownloadFile(grp.GroupPicture, picturePath)
+									Using client As New WebClient
+										client.DownloadFile(grp.GroupPicture, picturePath)
+									End Using
 									QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, "PictureFile", picturePath)
 									QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, "LineAttributes", 64) 'Sets MLI to show only the picture
 								End If
