@@ -4,11 +4,12 @@ Public Class ExcelExtract
     ''' Picks the layout reader from label cells. Tests run in order and the first match wins.
     ''' </summary>
     Public Shared Function ExcelQuoteVersion(quoteContents As System.Array) As QuoteBase
-        ' The two service duration layouts are probed only on a sheet that reaches row 24 and
-        ' column 6, so a smaller sheet still reaches the price quotation test. Any exception while
-        ' probing, such as an array too small for row 8 or 17, returns Nothing, the same as an
-        ' unrecognised sheet.
+        ' Any exception while probing, such as an array too small for row 8 or 17, returns
+        ' Nothing, the same as an unrecognised sheet.
         Try
+            ' The two service duration layouts are probed only on a sheet that reaches row 24 and
+            ' column 6, so a smaller sheet still reaches the price quotation test.
+            Dim reachesRow24 As Boolean = UBound(quoteContents, 1) >= 24 AndAlso UBound(quoteContents, 2) >= 6
             If quoteContents(1, 1) IsNot Nothing AndAlso quoteContents(1, 1).ToString.Trim() = "Quote:" Then
                 Return New CiscoQTPExcel(quoteContents)
 
@@ -30,10 +31,10 @@ Public Class ExcelExtract
             ElseIf quoteContents(1, 1) IsNot Nothing AndAlso quoteContents(1, 1).ToString.Trim() = "Vendor" Then
                 Return New CiscoQTPExcelSimple(quoteContents)
 
-            ElseIf UBound(quoteContents, 1) >= 24 AndAlso UBound(quoteContents, 2) >= 6 AndAlso quoteContents(8, 1) IsNot Nothing AndAlso quoteContents(8, 1).ToString.Trim() = "End Customer:" AndAlso quoteContents(24, 6) IsNot Nothing AndAlso quoteContents(24, 6).ToString().Trim() = "Service Duration" Then
+            ElseIf reachesRow24 AndAlso quoteContents(8, 1) IsNot Nothing AndAlso quoteContents(8, 1).ToString.Trim() = "End Customer:" AndAlso quoteContents(24, 6) IsNot Nothing AndAlso quoteContents(24, 6).ToString().Trim() = "Service Duration" Then
                 Return New CiscoServiceDurationExcel(quoteContents)
 
-            ElseIf UBound(quoteContents, 1) >= 24 AndAlso UBound(quoteContents, 2) >= 6 AndAlso quoteContents(23, 1) IsNot Nothing AndAlso quoteContents(23, 1).ToString.Trim().StartsWith("Items with Discounts") AndAlso quoteContents(24, 6) IsNot Nothing AndAlso quoteContents(24, 6).ToString().Trim() = "Service Duration" Then
+            ElseIf reachesRow24 AndAlso quoteContents(23, 1) IsNot Nothing AndAlso quoteContents(23, 1).ToString.Trim().StartsWith("Items with Discounts") AndAlso quoteContents(24, 6) IsNot Nothing AndAlso quoteContents(24, 6).ToString().Trim() = "Service Duration" Then
                 Return New CiscoServiceDurationExcel2(quoteContents)
 
             ElseIf quoteContents(8, 1) IsNot Nothing AndAlso quoteContents(8, 1).ToString.Trim() = "End Customer:" Then
