@@ -145,11 +145,11 @@ Public MustInherit Class CiscoBase
                 .SLIBufferSetValue(frmMain.cboCiscoLeadTime.Text, LeadTime)
 
                 If Group.GroupItems.Count = 0 Then
-                    .SLIBufferSetValue("LineType", 1)
-                    .SLIBufferSetValue("LineAttributes", 0)
+                    .SLIBufferSetValue("LineType", LineType.Item)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                 Else
-                    .SLIBufferSetValue("LineType", 8)
-                    .SLIBufferSetValue("LineAttributes", 0)
+                    .SLIBufferSetValue("LineType", LineType.Subtotal)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                 End If
 
                 .SLIBufferCopyToMLIBuffer()
@@ -230,8 +230,8 @@ Public MustInherit Class CiscoBase
                         End If
                     End If
 
-                    .SLIBufferSetValue("LineType", 1)
-                    .SLIBufferSetValue("LineAttributes", 10)
+                    .SLIBufferSetValue("LineType", LineType.Item)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
                     .SLIBufferCopyToMLIBuffer()
                 End With
             End If
@@ -320,7 +320,7 @@ Public MustInherit Class CiscoBase
                     .SLIBufferSetValue("Manufacturer", Item.Vendor)
                     .SLIBufferSetValue("ManufacturerPartNumber", Item.PartNumber)
                     .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
-                    .SLIBufferSetValue("LineType", 1)
+                    .SLIBufferSetValue("LineType", LineType.Item)
 
                     Dim att As Integer = 10
 
@@ -473,8 +473,8 @@ Public MustInherit Class CiscoBase
                     .SLIBufferSetValue("Manufacturer", "")
                     .SLIBufferSetValue("ManufacturerPartNumber", "")
                     .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
-                    .SLIBufferSetValue("LineType", 2)
-                    .SLIBufferSetValue("LineAttributes", 0)
+                    .SLIBufferSetValue("LineType", LineType.Heading)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                     .SLIBufferCopyToMLIBuffer()
                 End With
             ElseIf String.IsNullOrEmpty(Accessory.Section) AndAlso String.IsNullOrEmpty(Accessory.Description) AndAlso Not String.IsNullOrEmpty(Accessory.PartNumber) Then
@@ -495,8 +495,8 @@ Public MustInherit Class CiscoBase
                         .SLIBufferSetValue("ManufacturerPartNumber", "")
                         .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
                         .SLIBufferSetValue("Vendor", "")
-                        .SLIBufferSetValue("LineType", 2)
-                        .SLIBufferSetValue("LineAttributes", 0)
+                        .SLIBufferSetValue("LineType", LineType.Heading)
+                        .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                         .SLIBufferCopyToMLIBuffer()
                     End With
 
@@ -511,7 +511,7 @@ Public MustInherit Class CiscoBase
                         .SLIBufferSetValue("ManufacturerPartNumber", "")
                         .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
                         .SLIBufferSetValue("LineType", 4)
-                        .SLIBufferSetValue("LineAttributes", 0)
+                        .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                         .SLIBufferCopyToMLIBuffer()
                     End With
 
@@ -530,7 +530,7 @@ Public MustInherit Class CiscoBase
                     .SLIBufferSetValue("VendorPartNumber", vendorParts)
                     .SLIBufferSetValue("Vendor", Vendor)
                     .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
-                    .SLIBufferSetValue("LineType", 1)
+                    .SLIBufferSetValue("LineType", LineType.Item)
 
                     If frmMain.pnlServiceDuration.Visible AndAlso frmMain.chkServiceDuration.Checked Then
                         If Not String.IsNullOrEmpty(Service) Then

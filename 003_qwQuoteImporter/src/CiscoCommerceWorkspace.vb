@@ -86,11 +86,11 @@ Public Class CiscoCommerceWorkspace
                 ' The header's line type depends on whether the group has items, so an empty group
                 ' gets a different header line.
                 If g.GroupItems.Count = 0 Then
-                    .SLIBufferSetValue("LineType", 1)
-                    .SLIBufferSetValue("LineAttributes", 0)
+                    .SLIBufferSetValue("LineType", LineType.Item)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                 Else
-                    .SLIBufferSetValue("LineType", 8)
-                    .SLIBufferSetValue("LineAttributes", 0)
+                    .SLIBufferSetValue("LineType", LineType.Subtotal)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                 End If
                 .SLIBufferCopyToMLIBuffer()
             End With
@@ -123,8 +123,8 @@ Public Class CiscoCommerceWorkspace
                         .SLIBufferSetValue("CostModifier", GroupDiscount)
                     End If
                 End If
-                .SLIBufferSetValue("LineType", 1)
-                .SLIBufferSetValue("LineAttributes", 10)
+                .SLIBufferSetValue("LineType", LineType.Item)
+                .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
                 ' The quote number is written only when the option is checked, a target field is
                 ' chosen and the number is not empty. The combo text is used as the field name.
                 If frmMain.chkCiscoQuoteNumber.Checked = True AndAlso String.IsNullOrEmpty(frmMain.cboCiscoQuoteNumber.Text) = False AndAlso String.IsNullOrEmpty(QuoteNumber) = False Then
@@ -171,8 +171,8 @@ Public Class CiscoCommerceWorkspace
                             .SLIBufferSetValue("CostModifier", GroupItemDiscount)
                         End If
                     End If
-                    .SLIBufferSetValue("LineType", 1)
-                    .SLIBufferSetValue("LineAttributes", 10)
+                    .SLIBufferSetValue("LineType", LineType.Item)
+                    .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
                     If frmMain.chkCiscoQuoteNumber.Checked = True AndAlso String.IsNullOrEmpty(frmMain.cboCiscoQuoteNumber.Text) = False AndAlso String.IsNullOrEmpty(QuoteNumber) = False Then
                         .SLIBufferSetValue(frmMain.cboCiscoQuoteNumber.Text, QuoteNumber)
                     End If

@@ -200,11 +200,11 @@ Public MustInherit Class HPBase
                         .SLIBufferSetValue(frmMain.radHPDescriptionText.Text, DescriptionText)
                     End If
                     If oGroup.GroupItems.Count = 0 Then
-                        .SLIBufferSetValue("LineType", 1)
-                        .SLIBufferSetValue("LineAttributes", 0)
+                        .SLIBufferSetValue("LineType", LineType.Item)
+                        .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                     Else
-                        .SLIBufferSetValue("LineType", 8)
-                        .SLIBufferSetValue("LineAttributes", 0)
+                        .SLIBufferSetValue("LineType", LineType.Subtotal)
+                        .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndQty)
                     End If
                     .SLIBufferCopyToMLIBuffer()
                 End With
@@ -252,8 +252,8 @@ Public MustInherit Class HPBase
                             .SLIBufferSetValue(frmMain.radHPDescriptionText.Text, DescriptionText)
                         End If
                         .SLIBufferSetValue("PriceModifier", Adiscount)
-                        .SLIBufferSetValue("LineType", 1)
-                        .SLIBufferSetValue("LineAttributes", 10)
+                        .SLIBufferSetValue("LineType", LineType.Item)
+                        .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
                         .SLIBufferCopyToMLIBuffer()
                     End With
                 End If
@@ -321,11 +321,10 @@ Public MustInherit Class HPBase
                         .SLIBufferSetValue("ManufacturerPartNumber", oItem.PartNumber)
                         .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
                         .SLIBufferSetValue("PriceModifier", ItemDiscount)
-                        .SLIBufferSetValue("LineType", 1)
+                        .SLIBufferSetValue("LineType", LineType.Item)
                         ' Items are written with the same LineAttributes value as the group
                         ' quantity line.
-                        Dim LineAttributes As Integer = 10
-                        .SLIBufferSetValue("LineAttributes", LineAttributes)
+                        .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
                         .SLIBufferCopyToMLIBuffer()
                     End With
                 Next

@@ -449,7 +449,7 @@ Public MustInherit Class QuoteBase
 			valueD = QuoteManager.RemoveBadChars(valueD)
 
 			'This will set a new line item for the group price
-			Call oItemData.SLIBufferSetValue("LineType", 8)
+			Call oItemData.SLIBufferSetValue("LineType", LineType.Subtotal)
 			Call oItemData.SLIBufferSetValue("PriceModifier", "")
 			Call oItemData.SLIBufferCopyToMLIBuffer
 			' Cleared after each copy so header values do not carry into the next buffered line.
@@ -464,7 +464,7 @@ Public MustInherit Class QuoteBase
 			Call oItemData.SLIBufferSetValue("Manufacturer", "")
 			Call oItemData.SLIBufferSetValue("ManufacturerPartNumber", "")
 			Call oItemData.SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
-			Call oItemData.SLIBufferSetValue("LineType", 1)
+			Call oItemData.SLIBufferSetValue("LineType", LineType.Item)
 			Call oItemData.SLIBufferSetValue("LineAttributes", 12)
 			Call oItemData.SLIBufferCopyToMLIBuffer
 
@@ -553,11 +553,11 @@ Public MustInherit Class QuoteBase
 					Call oItemData.SLIBufferSetValue("VendorPartNumber", vendorPart)
 					Call oItemData.SLIBufferSetValue("TaxCode", GetDefaultTaxCode)
 					If frmMain.chkMakeGroupMembersCommentLines.Checked Then
-						Call oItemData.SLIBufferSetValue("LineType", 2)
-					Else : Call oItemData.SLIBufferSetValue("LineType", 1)
+						Call oItemData.SLIBufferSetValue("LineType", LineType.Heading)
+					Else : Call oItemData.SLIBufferSetValue("LineType", LineType.Item)
 					End If
 					If frmMain.chkPrintGroupMembers.Checked Then
-						Call oItemData.SLIBufferSetValue("LineAttributes", 10)
+						Call oItemData.SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
 					Else : Call oItemData.SLIBufferSetValue("LineAttributes", 12)
 					End If
 					Call oItemData.SLIBufferCopyToMLIBuffer
