@@ -252,12 +252,12 @@ Public MustInherit Class CiscoBase
                     PartPrice = "0"
                 End If
 
-                Dim GroupDescription = Item.Description.RemoveBadChars
-                Dim GroupLeadTime = String.Empty
+                Dim ItemDescription = Item.Description.RemoveBadChars
+                Dim ItemLeadTime = String.Empty
 
                 If frmMain.chkCiscoLeadTime.Checked Then
                     If Not String.IsNullOrEmpty(frmMain.cboCiscoLeadTime.Text) Then
-                        GroupLeadTime = Item.LeadTime
+                        ItemLeadTime = Item.LeadTime
                     End If
                 End If
 
@@ -283,11 +283,11 @@ Public MustInherit Class CiscoBase
                     .SLIBufferSetValue("QtyGroupMultiplier", ItemQty)
                     .SLIBufferSetValue("QtyBase", ItemQty)
                     .SLIBufferSetValue("Vendor", frmMain.txtCiscoVendor.Text)
-                    .SLIBufferSetValue("Description", GroupDescription)
+                    .SLIBufferSetValue("Description", ItemDescription)
                     .SLIBufferSetValue("UnitCost", PartPrice)
                     .SLIBufferSetValue("UnitPrice", PartPrice)
                     .SLIBufferSetValue("UnitList", PartPrice)
-                    .SLIBufferSetValue(frmMain.cboCiscoLeadTime.Text, GroupLeadTime)
+                    .SLIBufferSetValue(frmMain.cboCiscoLeadTime.Text, ItemLeadTime)
 
                     If frmMain.pnlServiceDuration.Visible AndAlso frmMain.chkServiceDuration.Checked Then
                         If Not String.IsNullOrEmpty(ItemDuration) AndAlso ItemDuration <> -1 Then
@@ -413,10 +413,10 @@ Public MustInherit Class CiscoBase
                 End If
             End If
 
-            Dim Line1 As String = String.Empty
+            Dim CcwNumber As String = String.Empty
             If frmMain.chkCiscoCCW.Checked Then
                 If Not String.IsNullOrEmpty(frmMain.cboCiscoCCW.Text) Then
-                    Line1 = Accessory.CiscoNumber
+                    CcwNumber = Accessory.CiscoNumber
                 End If
             End If
 
@@ -624,7 +624,7 @@ Public MustInherit Class CiscoBase
 
                     .SLIBufferSetValue(frmMain.cboCiscoLeadTime.Text, LeadTime)
                     .SLIBufferSetValue(frmMain.cboCiscoIncludedItem.Text, IncludedBy)
-                    .SLIBufferSetValue(frmMain.cboCiscoCCW.Text, Line1)
+                    .SLIBufferSetValue(frmMain.cboCiscoCCW.Text, CcwNumber)
 
                     If Not String.IsNullOrEmpty(Accessory.ItemNotes) Then
                         .SLIBufferSetValue("Notes", Accessory.ItemNotes)

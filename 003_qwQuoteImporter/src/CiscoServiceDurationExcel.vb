@@ -54,17 +54,17 @@ Public Class CiscoServiceDurationExcel : Inherits CiscoExcelBase
             For acc As Integer = startRow To endRow - 1
                 Dim newAccessories As New QuoteWerksQuoteImporterObject.Accessories
 
-                Dim qty As String = Nothing
+                Dim quantityModifier As String = Nothing
                 If ExcelItems(acc, 6) IsNot Nothing Then
-                    qty = ExcelItems(acc, 6).ToString()
+                    quantityModifier = ExcelItems(acc, 6).ToString()
                 End If
 
                 ' Column 6 holds the service duration, which is divided by 12 (36 becomes 3). A
                 ' blank or non-numeric value leaves no modifier.
-                If Not String.IsNullOrEmpty(qty) AndAlso IsNumeric(qty) Then
-                    qty = CDbl(qty) / 12
+                If Not String.IsNullOrEmpty(quantityModifier) AndAlso IsNumeric(quantityModifier) Then
+                    quantityModifier = CDbl(quantityModifier) / 12
                 Else
-                    qty = Nothing
+                    quantityModifier = Nothing
                 End If
 
                 Dim partNumber As String = If(ExcelItems(acc, 1) Is Nothing, Nothing, ExcelItems(acc, 1).ToString())
@@ -102,7 +102,7 @@ Public Class CiscoServiceDurationExcel : Inherits CiscoExcelBase
                         .ListPrice = If(ExcelItems(acc, 8) Is Nothing, Nothing, ExcelItems(acc, 8).ToString().OnlyMoney())
                         .Discount = ExcelItems(acc, 12)
                         .IncludedItem = If(ExcelItems(acc, 18) Is Nothing, Nothing, ExcelItems(acc, 18).ToString())
-                        .QuantityModifier = qty
+                        .QuantityModifier = quantityModifier
                     End With
                 Else
                     With newAccessories
@@ -114,7 +114,7 @@ Public Class CiscoServiceDurationExcel : Inherits CiscoExcelBase
                         .UnitPrice = If(ExcelItems(acc, 8) Is Nothing, Nothing, ExcelItems(acc, 8).ToString().OnlyMoney())
                         .ListPrice = If(ExcelItems(acc, 8) Is Nothing, Nothing, ExcelItems(acc, 8).ToString().OnlyMoney())
                         .IncludedItem = If(ExcelItems(acc, 18) Is Nothing, Nothing, ExcelItems(acc, 18).ToString())
-                        .QuantityModifier = qty
+                        .QuantityModifier = quantityModifier
                     End With
                 End If
 

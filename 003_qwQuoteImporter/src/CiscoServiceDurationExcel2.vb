@@ -47,17 +47,17 @@ Public Class CiscoServiceDurationExcel2
 
                 Dim part As New Accessories
 
-                Dim qty As String = Nothing
+                Dim quantityModifier As String = Nothing
                 If ExcelItems(row, 6) IsNot Nothing Then
-                    qty = ExcelItems(row, 6).ToString()
+                    quantityModifier = ExcelItems(row, 6).ToString()
                 End If
 
                 ' The service duration is in months, and dividing by 12 turns it into years for
                 ' the modifier. For example, 36 gives 3. Blank or non-numeric cells give Nothing.
-                If Not String.IsNullOrEmpty(qty) AndAlso IsNumeric(qty) Then
-                    qty = CDbl(qty) / 12
+                If Not String.IsNullOrEmpty(quantityModifier) AndAlso IsNumeric(quantityModifier) Then
+                    quantityModifier = CDbl(quantityModifier) / 12
                 Else
-                    qty = Nothing
+                    quantityModifier = Nothing
                 End If
 
                 Dim modelnumber As String = If(ExcelItems(row, 1) Is Nothing, Nothing, ExcelItems(row, 1).ToString())
@@ -67,14 +67,14 @@ Public Class CiscoServiceDurationExcel2
                 ' "1.23". A blank cell gives an empty string.
                 If modelnumber IsNot Nothing Then
 
-                    Dim decCnt As Boolean = False
+                    Dim decimalExists As Boolean = False
                     For j As Integer = 0 To modelnumber.Length - 1
                         Dim c As String = modelnumber(j)
                         If modelnumber(j) = "." Then
-                            If decCnt Then
+                            If decimalExists Then
                                 c = ""
                             Else
-                                decCnt = True
+                                decimalExists = True
                             End If
                         End If
                         modelNum &= c
@@ -91,7 +91,7 @@ Public Class CiscoServiceDurationExcel2
                     .LeadTime = If(ExcelItems(row, 10) Is Nothing, Nothing, ExcelItems(row, 10).ToString.Replace("-", "0"))
                     .UnitPrice = If(ExcelItems(row, 8) Is Nothing, Nothing, ExcelItems(row, 8).ToString.OnlyMoney)
                     .ListPrice = If(ExcelItems(row, 8) Is Nothing, Nothing, ExcelItems(row, 8).ToString.OnlyMoney)
-                    .QuantityModifier = qty
+                    .QuantityModifier = quantityModifier
                     .IncludedItem = If(ExcelItems(row, 12) Is Nothing, Nothing, ExcelItems(row, 12).ToString)
                 End With
                 ret.Add(part)

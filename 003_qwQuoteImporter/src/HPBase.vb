@@ -213,11 +213,11 @@ Public MustInherit Class HPBase
 
                 If oGroup.GroupItems.Count > 0 Then
                     ' AddItemDiscount
-                    Dim Adiscount As String = String.Empty
+                    Dim GroupDiscount As String = String.Empty
                     ' The discount goes into PriceModifier as "D" followed by the value, so "5"
                     ' gives "D5". A zero or missing discount leaves PriceModifier empty.
                     If Not String.IsNullOrEmpty(oGroup.Discount.OnlyMoney) AndAlso CDec(oGroup.Discount.OnlyMoney) > 0 Then
-                        Adiscount = "D" & oGroup.Discount.OnlyMoney
+                        GroupDiscount = "D" & oGroup.Discount.OnlyMoney
                     End If
 
                     With QuoteWerksObject.ItemFunctions
@@ -251,7 +251,7 @@ Public MustInherit Class HPBase
                         If frmMain.chkHPDescriptionText.Checked Then
                             .SLIBufferSetValue(frmMain.radHPDescriptionText.Text, DescriptionText)
                         End If
-                        .SLIBufferSetValue("PriceModifier", Adiscount)
+                        .SLIBufferSetValue("PriceModifier", GroupDiscount)
                         .SLIBufferSetValue("LineType", LineType.Item)
                         .SLIBufferSetValue("LineAttributes", lineAttributes.AllowPriceAndDesc)
                         .SLIBufferCopyToMLIBuffer()

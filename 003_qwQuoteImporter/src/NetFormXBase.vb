@@ -126,7 +126,7 @@ Public MustInherit Class NetFormXBase
             End With
 
             ' End subtotal line (NetFormX)
-            Dim _sEndDesc As String = String.Empty
+            Dim _sEndPriceModifier As String = String.Empty
 
             If Not String.IsNullOrEmpty(_Group.Discount) Then
                 If CDec(_Group.Discount) > 0 Then
@@ -158,7 +158,7 @@ Public MustInherit Class NetFormXBase
                 .SLIBufferSetValue("UnitCost", _sEndUnitPrice)
                 .SLIBufferSetValue("UnitPrice", _sEndUnitPrice)
                 .SLIBufferSetValue("UnitList", _sEndUnitPrice)
-                .SLIBufferSetValue("PriceModifier", _sEndDesc)
+                .SLIBufferSetValue("PriceModifier", _sEndPriceModifier)
                 .SLIBufferSetValue("Manufacturer", _Group.Vendor)
                 .SLIBufferSetValue("ManufacturerPartNumber", _Group.CatalogNumber)
                 .SLIBufferSetValue("TaxCode", GetDefaultTaxCode)

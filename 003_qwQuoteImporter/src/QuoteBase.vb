@@ -130,19 +130,19 @@ Public MustInherit Class QuoteBase
 	End Function
 
 	Public Function QWVersionCheckForImages() As Boolean
-		Dim str As String = QuoteWerksObject.VersionMajor.ToString()
-		Dim ver As String = QuoteWerksObject.VersionMinor.ToString()
+		Dim majorVersion As String = QuoteWerksObject.VersionMajor.ToString()
+		Dim minorVersion As String = QuoteWerksObject.VersionMinor.ToString()
 
-		Dim majorLeft As Integer = ReturnVersionNumber(str, True)
-		Dim majorRight As Integer = ReturnVersionNumber(str, False)
-		Dim minorLeft As Integer = ReturnVersionNumber(ver, True)
-		Dim minorRight As Integer = ReturnVersionNumber(ver, False)
+		Dim majorLeft As Integer = ReturnVersionNumber(majorVersion, True)
+		Dim majorRight As Integer = ReturnVersionNumber(majorVersion, False)
+		Dim minorLeft As Integer = ReturnVersionNumber(minorVersion, True)
+		Dim minorRight As Integer = ReturnVersionNumber(minorVersion, False)
 
-		Dim ver1 As Version = New Version(majorLeft, majorRight, minorLeft, minorRight)
-		Dim iniVersion As Version = New Version("4.7.1.2")
+		Dim installedVersion As Version = New Version(majorLeft, majorRight, minorLeft, minorRight)
+		Dim requiredVersion As Version = New Version("4.7.1.2")
 
 		' Any result other than -1 means equal to or newer than the threshold.
-		If ver1.CompareTo(iniVersion) <> -1 Then Return True
+		If installedVersion.CompareTo(requiredVersion) <> -1 Then Return True
 
 		Return False
 	End Function
@@ -278,19 +278,19 @@ Public MustInherit Class QuoteBase
 
 			'AddLineItemToDocument(Quantity, Description, [Unit Price, [Unit Cost, [Unit Price]]], Manufacturer, Manufacturer Part Number, Vendor, Vendor Part Number, Match Category, Honor Price Modifier, [Line Attributes, [Line Type]])
 			Dim MLINumber As Integer = QuoteWerksObject.ItemFunctions.AddLineItemToDocument(grp.GroupQuantity, name, price, price, price, "", "", "", "", True, 1, 0)
-			Dim description1 As String = String.Empty
-			Dim valueD As String = (If(String.IsNullOrEmpty(grp.QuoteNumber), dq.QuoteNumber, grp.QuoteNumber))
-			valueD = RemoveBadChars(valueD)
+			Dim itemDescriptions As String = String.Empty
+			Dim quoteNumber As String = (If(String.IsNullOrEmpty(grp.QuoteNumber), dq.QuoteNumber, grp.QuoteNumber))
+			quoteNumber = RemoveBadChars(quoteNumber)
 
 			' PictureFile is cleared first, so a line whose picture is skipped or fails ends up
 			' with none.
 			QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, "PictureFile", "")
-			If Not String.IsNullOrEmpty(grp.GroupPicture) AndAlso Not String.IsNullOrEmpty(valueD) Then
+			If Not String.IsNullOrEmpty(grp.GroupPicture) AndAlso Not String.IsNullOrEmpty(quoteNumber) Then
 				If allowImage Then
 					If frmMain.chkDellIncludePictures.Checked Then
 						Dim imageDir As String = Path.Combine(QuoteWerksObject.InstallationPath, "Images")
 						Dim filename As String = grp.GroupPicture.Substring(grp.GroupPicture.LastIndexOf("/") + 1)
-						Dim picturefilename As String = valueD.Replace("/", "") & "-" & filename
+						Dim picturefilename As String = quoteNumber.Replace("/", "") & "-" & filename
 						If Directory.Exists(imageDir) Then
 							' A failed download is ignored, and the line keeps the empty
 							' PictureFile set above.
@@ -316,9 +316,9 @@ Public MustInherit Class QuoteBase
 				End If
 			End If
 
-			If frmMain.chkDellQuoteNumber.Checked AndAlso Not String.IsNullOrEmpty(frmMain.cboDellQuoteNumber.Text) AndAlso Not String.IsNullOrEmpty(valueD) Then
+			If frmMain.chkDellQuoteNumber.Checked AndAlso Not String.IsNullOrEmpty(frmMain.cboDellQuoteNumber.Text) AndAlso Not String.IsNullOrEmpty(quoteNumber) Then
 				' The text chosen in the combo box is used as the QuoteWerks field name.
-				QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, frmMain.cboDellQuoteNumber.Text, valueD)
+				QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, frmMain.cboDellQuoteNumber.Text, quoteNumber)
 			End If
 
 			If grp.GroupItems.Count > 0 Then
@@ -360,7 +360,7 @@ Public MustInherit Class QuoteBase
 			End If
 			QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, "Vendor", frmMain.txtVendor.Text)
 
-			' All items share the one line. Their text is gathered into description1, one row per
+			' All items share the one line. Their text is gathered into itemDescriptions, one row per
 			' item. The identifier is written to the same field on every pass, so only the last
 			' item's identifier remains, and it is written even when that item's description is
 			' empty.
@@ -384,9 +384,9 @@ Public MustInherit Class QuoteBase
 					If quant > 1 Then qty = item.Quantity
 
 					If Not String.IsNullOrEmpty(qty) Then
-						description1 &= qty & " - " & tempdesc.Replace(vbCrLf, " ") & vbCrLf
+						itemDescriptions &= qty & " - " & tempdesc.Replace(vbCrLf, " ") & vbCrLf
 					Else
-						description1 &= tempdesc.Replace(vbCrLf, " ") & vbCrLf
+						itemDescriptions &= tempdesc.Replace(vbCrLf, " ") & vbCrLf
 					End If
 				End If
 
@@ -402,9 +402,9 @@ Public MustInherit Class QuoteBase
 				If frmMain.radCustomMemo.Text = "Description" Then
 					Dim tempdesctext As String = QuoteWerksObject.ItemFunctions.LineItemGetValue(MLINumber, "Description")
 					If Not String.IsNullOrEmpty(tempdesctext) Then tempdesctext &= vbNewLine
-					QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, frmMain.radCustomMemo.Text, tempdesctext & description1)
+					QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, frmMain.radCustomMemo.Text, tempdesctext & itemDescriptions)
 				Else
-					QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, frmMain.radCustomMemo.Text, description1)
+					QuoteWerksObject.ItemFunctions.LineItemSetValue(MLINumber, frmMain.radCustomMemo.Text, itemDescriptions)
 				End If
 			End If
 
@@ -445,8 +445,8 @@ Public MustInherit Class QuoteBase
 			Call oItemData.SLIBufferSetValue("Description", name)
 
 
-			Dim valueD As String = (If(String.IsNullOrEmpty(grp.QuoteNumber), dq.QuoteNumber, grp.QuoteNumber))
-			valueD = QuoteManager.RemoveBadChars(valueD)
+			Dim quoteNumber As String = (If(String.IsNullOrEmpty(grp.QuoteNumber), dq.QuoteNumber, grp.QuoteNumber))
+			quoteNumber = QuoteManager.RemoveBadChars(quoteNumber)
 
 			'This will set a new line item for the group price
 			Call oItemData.SLIBufferSetValue("LineType", LineType.Subtotal)
@@ -535,8 +535,8 @@ Public MustInherit Class QuoteBase
 						End If
 					End If
 
-					If frmMain.chkDellQuoteNumber.Checked AndAlso Not String.IsNullOrEmpty(frmMain.cboDellQuoteNumber.Text) AndAlso Not String.IsNullOrEmpty(valueD) Then
-							Call oItemData.SLIBufferSetValue(frmMain.cboDellQuoteNumber.Text, valueD)
+					If frmMain.chkDellQuoteNumber.Checked AndAlso Not String.IsNullOrEmpty(frmMain.cboDellQuoteNumber.Text) AndAlso Not String.IsNullOrEmpty(quoteNumber) Then
+							Call oItemData.SLIBufferSetValue(frmMain.cboDellQuoteNumber.Text, quoteNumber)
 					End If
 
 

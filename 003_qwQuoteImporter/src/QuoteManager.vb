@@ -293,7 +293,7 @@ Public Class QuoteManager
         Return Nothing
     End Function
     Private Shared Function CleanHTMLFile(ByVal htmlContents As String)
-        Dim hc = htmlContents
+        Dim originalContents = htmlContents
         If Not htmlContents.Contains("schemas-microsoft-com:office:word") AndAlso Not htmlContents.Contains("<!-- QuoteFinePrint Stop --><BR>") Then
             Dim tidyParser As New Tidy()
             tidyParser.Options.DropEmptyParas = True
@@ -321,7 +321,7 @@ Public Class QuoteManager
         End If
         htmlContents = QuoteManager.RemoveBadChars(htmlContents)
         If String.IsNullOrEmpty(htmlContents) Then
-            htmlContents = hc
+            htmlContents = originalContents
         End If
         Return htmlContents
     End Function
