@@ -96,7 +96,6 @@ Public MustInherit Class CiscoBase
                 Vendor = Group.Vendor
             End If
 
-            Dim ProductClass As String = String.Empty
             Dim Discount As String = String.Empty
 
             ' Discounts are written as "D" followed by the amount, so 12.5 becomes "D12.5". A
@@ -373,10 +372,7 @@ Public MustInherit Class CiscoBase
             .SLIBufferClear
         End With
 
-        Dim offsety As Integer = 0
         For Each Accessory In dq.Accessories
-
-            offsety += 1
 
             Dim vendorParts As String = Accessory.VendorPart
             Dim ManufPartNumber As String = Accessory.PartNumber

@@ -41,7 +41,7 @@ Public Class CiscoCommerceWorkspace
             partnumber = g.PartNumber
             man_part_number = g.PartNumber
             ' A group without its own quote number uses the quote's number.
-            QuoteNumber = CStr(If(String.IsNullOrEmpty(g.QuoteNumber), dq.QuoteNumber, g.QuoteNumber))
+            QuoteNumber = If(String.IsNullOrEmpty(g.QuoteNumber), dq.QuoteNumber, g.QuoteNumber)
             QuoteNumber = RemoveBadChars(QuoteNumber)
             Dim GroupDescription As String = RemoveBadChars(g.GroupDescription)
             Dim groupquantity As String = If(g.GroupQuantity IsNot Nothing AndAlso Not String.IsNullOrEmpty(g.GroupQuantity.ToString.OnlyMoney), g.GroupQuantity, "1")

@@ -159,7 +159,6 @@ Public MustInherit Class HPBase
                 End If
                 Dim vendorPartNumber As String = String.Empty
                 Dim manPartNumber As String = oGroup.PartNumber
-                Dim Quote = QuoteManager.RemoveBadChars(If(String.IsNullOrEmpty(oGroup.QuoteNumber), dq.QuoteNumber, oGroup.QuoteNumber))
                 Dim ClassText As String = String.Empty
                 If frmMain.chkHPClassText.Checked AndAlso Not String.IsNullOrEmpty(frmMain.radHPClassText.Text) Then
                     ClassText = oGroup.ClassText

@@ -1,7 +1,6 @@
 Imports System.Runtime.InteropServices
 
 Public Class INIManager
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
     <DllImport("KERNEL32.DLL", EntryPoint:= _
      "GetPrivateProfileStringW", ExactSpelling:=True, CharSet:=CharSet.Unicode, _
      SetLastError:=True, CallingConvention:=CallingConvention.StdCall)> _
@@ -13,9 +12,7 @@ Public Class INIManager
                      ByVal nSize As Integer, _
                      ByVal lpFilename As String) As Integer
     End Function
-#Enable Warning BC42105 ' Function doesn't return a value on all code paths
 
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
     <DllImport("KERNEL32.DLL", EntryPoint:= _
      "WritePrivateProfileStringW", ExactSpelling:=True, CharSet:=CharSet.Unicode, _
      SetLastError:=True, CallingConvention:=CallingConvention.StdCall)> _
@@ -25,8 +22,6 @@ Public Class INIManager
                      ByVal lpString As String, _
                      ByVal lpFilename As String) As Integer
     End Function
-
-#Enable Warning BC42105 ' Function doesn't return a value on all code paths
 
     ''' <summary>
     ''' Returns an empty string for a missing key and for an empty value alike; bFound tells them

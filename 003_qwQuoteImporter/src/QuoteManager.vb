@@ -53,7 +53,7 @@ Public Class QuoteManager
                                              </QuoteFileTypeRequest>
             Dim xmlString As String = requestElement.ToString()
             Dim bytes As Byte() = utf8.GetBytes(xmlString)
-            request.ContentLength = CLng(bytes.Length)
+            request.ContentLength = bytes.Length
             Using requestStream As Stream = request.GetRequestStream()
                 requestStream.Write(bytes, 0, bytes.Length)
                 requestStream.Close()
@@ -63,8 +63,7 @@ Public Class QuoteManager
                 responseText = reader.ReadToEnd()
             End Using
         Catch caught As Exception
-            Dim rethrown As Exception = caught
-            Throw rethrown
+            Throw caught
         Finally
             If (response IsNot Nothing) Then
                 response.GetResponseStream().Close()
@@ -100,8 +99,7 @@ Public Class QuoteManager
         Return result
     End Function
     Private Shared Function ConvertStringToEnum(status As String) As QuoteWerksQuoteImporterObject.GroupClass.QT
-        Dim statusEnum As QuoteWerksQuoteImporterObject.GroupClass.QT = CType([Enum].Parse(GetType(QuoteWerksQuoteImporterObject.GroupClass.QT), status), QuoteWerksQuoteImporterObject.GroupClass.QT)
-        Return statusEnum
+        Return CType([Enum].Parse(GetType(QuoteWerksQuoteImporterObject.GroupClass.QT), status), QuoteWerksQuoteImporterObject.GroupClass.QT)
 
     End Function
     Private Shared Sub ContentServerRequest(ByVal htmlContents As String, ByVal folderPath As String, ByVal filePath As String, ByVal textString As String)
@@ -142,7 +140,7 @@ Public Class QuoteManager
                                              </QuoteImportRequest>
             Dim xmlString As String = requestElement.ToString()
             Dim bytes As Byte() = utf8.GetBytes(xmlString)
-            request.ContentLength = CLng(bytes.Length)
+            request.ContentLength = bytes.Length
             Using requestStream As Stream = request.GetRequestStream()
                 requestStream.Write(bytes, 0, bytes.Length)
                 requestStream.Close()
@@ -152,8 +150,7 @@ Public Class QuoteManager
                 responseText = reader.ReadToEnd()
             End Using
         Catch caught As Exception
-            Dim rethrown As Exception = caught
-            Throw rethrown
+            Throw caught
         Finally
             If (response IsNot Nothing) Then
                 response.GetResponseStream().Close()
@@ -218,7 +215,7 @@ Public Class QuoteManager
         If quote Is Nothing Then
             Throw New ParseError("Unable to determine Quote version.")
         End If
-        CType(quote, IStart).Start(qwqi)
+        quote.Start(qwqi)
         If qwqi.QuoteType = 1 AndAlso frmMain.chkDellQuoteNumber.Checked AndAlso Not String.IsNullOrEmpty(frmMain.cboDellQuoteNumber.Text) _
             AndAlso String.IsNullOrEmpty(qwqi.QuoteNumber) AndAlso qwqi.IsDellPremier = False Then
             Throw New ParseError("Your quote was added into QuoteWerks, but we were not able to parse the QuoteNumber")
@@ -268,7 +265,7 @@ Public Class QuoteManager
         request.Method = "POST"
         request.ContentType = "text/xml"
         Dim bytes As Byte() = New UTF8Encoding().GetBytes(requestElement.ToString())
-        request.ContentLength = CLng(bytes.Length)
+        request.ContentLength = bytes.Length
         Using requestStream As Stream = request.GetRequestStream()
             requestStream.Write(bytes, 0, bytes.Length)
         End Using

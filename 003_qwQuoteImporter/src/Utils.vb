@@ -13,7 +13,6 @@ Public Class SerializationUtils
     End Function
 
     Public Shared Sub DeserializeObjectFromXml(Of T)(ByVal serializedObject As String, ByRef deserializedAction As T)
-        Dim xmlOfObject As New System.IO.StringWriter()
         Dim xmlt As New System.Xml.Serialization.XmlSerializer(GetType(T))
         Dim sr As New StringReader(serializedObject)
         deserializedAction = CType(xmlt.Deserialize(sr), T)
@@ -39,9 +38,7 @@ Public Class Utils
         Private lngAllocated As Long
         Private mlUsed As Long
 
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
         Public Property BufferSize() As Integer
-#Enable Warning BC42105 ' Function doesn't return a value on all code paths
             Get
                 Return CInt(lngAllocated)
             End Get
@@ -52,9 +49,7 @@ Public Class Utils
             End Set
         End Property
 
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
         Public Property Text() As String
-#Enable Warning BC42105 ' Function doesn't return a value on all code paths
             Get
                 Return Mid$(strText, 1, mlUsed)
             End Get
