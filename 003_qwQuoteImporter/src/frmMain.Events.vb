@@ -171,16 +171,4 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub KryptonHeaderGroup1_Paint(sender As Object, e As PaintEventArgs) Handles KryptonHeaderGroup1.Paint
-
-    End Sub
-
-    Private Sub KryptonPanel1_Paint(sender As Object, e As PaintEventArgs) Handles KryptonPanel1.Paint
-
-    End Sub
-
-    Private Sub KryptonPanel2_Paint(sender As Object, e As PaintEventArgs) Handles KryptonPanel2.Paint
-
-    End Sub
-
 End Class

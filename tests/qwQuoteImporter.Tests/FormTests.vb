@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports qwQuoteImporter
 
 ''' <summary>
-''' The main form's jobs, through its controls and handlers as the program wires them.
+''' What the main form does, through its controls and handlers as the program wires them.
 ''' </summary>
 Public Class FormTests
 
