@@ -6,8 +6,7 @@ namespace DevExpress.UserSkins {
 		public string[] SkinInfo1 {
 			get {
 				// Each get builds a new array, so caller edits stay local.
-				string[] result = new string[] { "ZalreVo", "zalrevo." };
-				return result;
+				return new string[] { "ZalreVo", "zalrevo." };
 			}
 		}
 
