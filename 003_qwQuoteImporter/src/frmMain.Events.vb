@@ -41,12 +41,13 @@ Partial Public Class frmMain
             My.Settings.Upgrade()
             My.Settings.SettingsUpdated = True
         End If
+        Dim options = OptionControls()
         ' The designer lists the document's custom text fields only in some field choosers; the
         ' ones it left empty offer the same fields.
-        For Each combo In OptionControls().Values.OfType(Of ComboBox)().Where(Function(c) c.Items.Count = 0)
+        For Each combo In options.Values.OfType(Of ComboBox)().Where(Function(c) c.Items.Count = 0)
             combo.Items.AddRange(cboIdentifier.Items.Cast(Of Object)().ToArray())
         Next
-        For Each pair In OptionControls()
+        For Each pair In options
             If TypeOf pair.Value Is ButtonBase Then
                 pair.Value.Checked = My.Settings(pair.Key)
             Else

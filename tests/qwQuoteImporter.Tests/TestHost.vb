@@ -18,8 +18,7 @@ Public Module TestHost
 
     ''' <summary>
     ''' A new main form, shown so that its Load restores the options from default settings (changed
-    ''' first by the caller's action, if any), with
-    ''' the stand-ins running and an empty open document.
+    ''' first by the caller's action, if any), with the stand-ins running and an empty open document.
     ''' </summary>
     Public Function NewForm(Optional ByVal settings As Action(Of Global.qwQuoteImporter.My.MySettings) = Nothing) As frmMain
         If _serverUrl Is Nothing Then
